@@ -33,12 +33,14 @@ Public Class BinaryConverter
         If RadioBtnDecimal.Checked = True Then
             Dim UserInput As String = txtInput.Text
             Dim UserDecimal As Integer
-            ' ByteLength starts at 0, so the length is always checked once, and the prompt repeats
-            ' until the text has exactly eight characters.
+            ' ByteLength starts at 0, so the text is always checked once, and the prompt repeats
+            ' until the text is exactly eight 0s and 1s, or is left empty or cancelled.
             Do Until ByteLength = 8
                 ByteLength = Len(UserInput)
+                If UserInput Like "*[!01]*" Then ByteLength = 0
                 If Not ByteLength = 8 Then
                     UserInput = InputBox("That is not a valid byte please enter a valid one eg. 10101010")
+                    If UserInput = "" Then Exit Sub
                 End If
             Loop
             UserDecimal = Convert2Decimal(UserInput)

@@ -24,6 +24,19 @@ Public Class BinaryConverterTests
         Return Not e.Handled
     End Function
 
+    'Answers the next InputBox as a user does: types the text and presses OK.
+    Private Shared Sub Answer(text As String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f IsNot BinaryConverter)
+                                   If box Is Nothing Then Return
+                                   timer.Dispose()
+                                   box.Controls.OfType(Of TextBox)().Single().Text = text
+                                   box.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+                               End Sub
+        timer.Start()
+    End Sub
+
     <Fact>
     Public Sub StartOpensTheConverterWindowAsMainForm()
         Dim started As Form = Nothing
@@ -63,6 +76,8 @@ Public Class BinaryConverterTests
         Assert.Equal("Your number contains 1   1. Adding that to your number we get: 5", lines(7))
         Assert.Equal("Your original byte was: 00000101", lines(8))
         Assert.Equal("Here is your final number: 5", lines(9))
+        Answer("00000011") 'A letter in eight characters is asked again, not read.
+        Assert.Equal("Here is your final number: 3", Convert(True, "0000000a").Last())
     End Sub
 
     <Fact>
