@@ -115,8 +115,8 @@ Public Class BinaryConverter
         ' Converting to decimal means the input is a byte, so only 0 and 1 can be typed.
         If RadioBtnDecimal.Checked = True Then ' Limits input based on the user selection.
             Select Case e.KeyChar
-                ' Chr(8) is Backspace, kept so typed digits can still be deleted.
-                Case "0"c, "1"c, Chr(8)
+                ' Backspace is kept so typed digits can still be deleted.
+                Case "0"c, "1"c, ControlChars.Back
                     e.Handled = False
                 Case Else
                     e.Handled = True
@@ -126,7 +126,7 @@ Public Class BinaryConverter
         ' Converting to binary means the input is a number, so any digit can be typed.
         If RadioBtnBinary.Checked = True Then ' Limits input based on the user selection.
             Select Case e.KeyChar
-                Case "0"c To "9"c, Chr(8)
+                Case "0"c To "9"c, ControlChars.Back
                     e.Handled = False
                 Case Else
                     e.Handled = True

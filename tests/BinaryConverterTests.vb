@@ -106,11 +106,11 @@ Public Class BinaryConverterTests
             Assert.True(Typed(form, "x"c)) 'Neither chosen: any key goes through.
             form.RadioBtnDecimal.Checked = True
             Assert.True(Typed(form, "1"c))
-            Assert.True(Typed(form, Chr(8)))
+            Assert.True(Typed(form, ControlChars.Back))
             Assert.False(Typed(form, "2"c))
             form.RadioBtnBinary.Checked = True
             Assert.True(Typed(form, "9"c))
-            Assert.True(Typed(form, Chr(8)))
+            Assert.True(Typed(form, ControlChars.Back))
             Assert.False(Typed(form, "x"c))
         End Using
     End Sub
